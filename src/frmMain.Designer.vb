@@ -734,7 +734,8 @@ Partial Class frmMain
         Me.Controls.Add(Me.cmdDoneOptions)
         Me.Controls.Add(Me.grpAbout)
         Me.Controls.Add(Me.grpOptions)
-        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.MaximizeBox = False
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.Menu = Me.mnuMain
         Me.Name = "frmMain"

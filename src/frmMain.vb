@@ -142,6 +142,19 @@ Public Class frmMain
         m_picMin = New PictureBox() {picHrsMaj4, picHrsMin4, picMinMaj4, picMinMin4, picSecMaj4, picSecMin4}
         m_picSec = New PictureBox() {picHrsMaj2, picHrsMin2, picMinMaj2, picMinMin2, picSecMaj2, picSecMin2}
 
+        m_pfnLayout = New _DLayoutSub() {AddressOf _layoutV, AddressOf _layoutH}
+        m_pfnResetLEDs = New _DResetLEDSub() {AddressOf _resetV, AddressOf _resetH}
+        m_pfnUpdateLEDs = New _DUpdateLEDSub() {AddressOf _updateV, AddressOf _updateH}
+
+        '  Set sizes: collapsed keeps the LED columns, which end where the panels begin, and
+        '  horizontal drops the unused bottom LED row. Both read the controls, which the form may
+        '  have scaled to its font.
+
+        m_szExpanded = Me.Size
+        m_szOriginalV = New Size(Me.Width - Me.ClientSize.Width + grpOptions.Left, Me.Height)
+        m_szOriginalH = New Size(m_szOriginalV.Width, m_szOriginalV.Height - (picHrsMaj1.Top - picHrsMaj2.Top))
+        m_aOriginalSize = New Size() {m_szOriginalV, m_szOriginalH}
+
         '  Load settings.
 
         Dim strLEDFormat As String = GetEngineData(g_strEngineDataSection, "iFormat")

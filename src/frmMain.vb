@@ -126,6 +126,11 @@ Public Class frmMain
 
         '  Set icons.
 
+        Dim resources As New ResourceManager(GetType(frmMain))
+        m_icoShowTime = CType(resources.GetObject("icoShowTime"), Icon)
+        m_icoAMPM = CType(resources.GetObject("icoAMPM"), Icon)
+        m_icoAlarm = CType(resources.GetObject("icoAlarm"), Icon)
+
         sbpMain.Icon = m_icoShowTime
 
         '  Set arrays.

@@ -16,9 +16,20 @@ Public Class ClockWindowTests
                             End Sub)
     End Function
 
-    Private Function Tick() As Date
-        Return WithinSecond(Sub() GetType(Timer).GetMethod("OnTick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(m_frm.timTicker, {EventArgs.Empty}))
-    End Function
+    ''' <summary>
+    ''' Raises an event as the control itself does, through its protected On method.
+    ''' </summary>
+    Private Shared Sub Raise(oControl As Object, strMethod As String, e As EventArgs)
+        oControl.GetType().GetMethod(strMethod, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(oControl, {e})
+    End Sub
+
+    Private Sub Tick()
+        Raise(m_frm.timTicker, "OnTick", EventArgs.Empty)
+    End Sub
+
+    Private Sub ClickPanel(sbp As StatusBarPanel)
+        Raise(m_frm.stbStatus, "OnPanelClick", New StatusBarPanelClickEventArgs(sbp, MouseButtons.Left, 1, 0, 0))
+    End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         m_frm.Dispose()
@@ -45,7 +56,7 @@ Public Class ClockWindowTests
 
         m_frm.mnuToolsOptions.PerformClick()
         m_frm.cboLEDFormat.SelectedIndex = 1
-        Dim dt As Date = Tick()
+        Dim dt As Date = WithinSecond(AddressOf Tick)
 
         Assert.Equal(RowsFor(15, dt), RowsLEDs(m_frm, 2))
         Assert.False(m_frm.picHrsMaj1.Visible Or m_frm.picSecMin1.Visible)
@@ -60,7 +71,7 @@ Public Class ClockWindowTests
         StartForm()
 
         m_frm.cboLEDColors.SelectedIndex = 3
-        Dim dt As Date = Tick()
+        Dim dt As Date = WithinSecond(AddressOf Tick)
 
         Assert.Equal(ColumnsFor(15, dt), ColumnsLEDs(m_frm, 4))
     End Sub
@@ -71,11 +82,11 @@ Public Class ClockWindowTests
         SetClock(15)
         StartForm()
         Assert.True(m_frm.rad12h.Checked)
-        Dim dt As Date = Tick()
+        Dim dt As Date = WithinSecond(AddressOf Tick)
         Assert.Equal(ColumnsFor(3, dt), ColumnsLEDs(m_frm, 2))
 
         m_frm.rad24h.PerformClick()
-        dt = Tick()
+        dt = WithinSecond(AddressOf Tick)
 
         Assert.Equal(ColumnsFor(15, dt), ColumnsLEDs(m_frm, 2))
     End Sub
@@ -97,6 +108,91 @@ Public Class ClockWindowTests
         Assert.False(m_frm.grpOptions.Visible)
         Assert.True(m_frm.mnuToolsOptions.Enabled)
         Assert.Equal(szCollapsed, m_frm.Size)
+    End Sub
+
+    <Fact>
+    Public Sub AlarmPanelSetsTheAlarmWithItsIconAndPMFlagAndDoneClosesIt()
+        UseDataFile()
+        StartForm()
+
+        ClickPanel(m_frm.sbpAlarm)
+        Assert.True(m_frm.grpAlarm.Visible)
+        Assert.False(m_frm.mnuToolsAlarms.Enabled)
+        m_frm.timAlarmTime.Value = Today.AddHours(15).AddMinutes(20)
+        m_frm.cmdSetAlarm.PerformClick()
+        Assert.NotNull(m_frm.sbpAlarm.Icon)
+        m_frm.cmdDoneAlarm.PerformClick()
+        Assert.False(m_frm.grpAlarm.Visible)
+        Assert.True(m_frm.mnuToolsAlarms.Enabled)
+
+        m_frm.mnuFileExit.PerformClick()
+        Assert.Equal({"15", "20", "1", "1"}, Saved("iAlarmH", "iAlarmM", "bAlarm", "iAlarmAMPM"))
+    End Sub
+
+    <Fact>
+    Public Sub SavedAlarmIsSetAtStartAndUnsetClearsIt()
+        UseDataFile("bAlarm=1", "iAlarmH=7")
+        StartForm()
+        Assert.NotNull(m_frm.sbpAlarm.Icon)
+
+        m_frm.mnuToolsAlarms.PerformClick()
+        m_frm.cmdUnsetAlarm.PerformClick()
+
+        Assert.Null(m_frm.sbpAlarm.Icon)
+        m_frm.mnuFileExit.PerformClick()
+        Assert.Equal({"0"}, Saved("bAlarm"))
+    End Sub
+
+    <Fact>
+    Public Sub AlarmSecondOpensTheMessageBoxOnItsOwnThread()
+        UseDataFile()
+        StartForm()
+        SetClock(15)
+        m_frm.mnuToolsAlarms.PerformClick()
+        m_frm.timAlarmTime.Value = Now
+        m_frm.cmdSetAlarm.PerformClick()
+
+        Tick()
+
+        Dim frmBox As Form = Nothing
+        For i As Integer = 1 To 50
+            frmBox = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Text = "BinaryClock ALARM!!!")
+            If frmBox IsNot Nothing Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Assert.NotNull(frmBox)
+        Assert.True(frmBox.InvokeRequired)
+        frmBox.Invoke(New Action(AddressOf frmBox.Close))
+    End Sub
+
+    <Fact>
+    Public Sub FirstPanelShowsTheTimeForFiveTicks()
+        UseDataFile()
+        StartForm()
+        SetClock(15)
+
+        ClickPanel(m_frm.sbpMain)
+        Dim strTime As String = Now.ToShortTimeString()
+        For i As Integer = 1 To 4
+            Tick()
+        Next
+        Assert.Equal(strTime, m_frm.sbpMain.Text)
+
+        Tick()
+        Assert.Equal("", m_frm.sbpMain.Text)
+    End Sub
+
+    <Fact>
+    Public Sub PMIconFollowsTheHourInTwelveHourFormat()
+        UseDataFile("iFormat=1")
+        SetClock(15)
+        StartForm()
+        Assert.NotNull(m_frm.sbpAMPM.Icon)
+
+        SetClock(9)
+        Tick()
+
+        Assert.Null(m_frm.sbpAMPM.Icon)
     End Sub
 
 End Class

@@ -24,6 +24,15 @@ Module TestSupport
     End Sub
 
     ''' <summary>
+    ''' The values that the data file holds now, read as the program reads them.
+    ''' </summary>
+    Public Function Saved(ParamArray aKeys() As String) As String()
+        Using f As New frmMain()
+            Return aKeys.Select(Function(strKey) f.GetEngineData(SysConfig.g_strEngineDataSection, strKey)).ToArray()
+        End Using
+    End Function
+
+    ''' <summary>
     ''' The test command runs under libfaketime, which reads the clock from this file: the clock
     ''' jumps to iHour:10:30 today and runs on from there.
     ''' </summary>

@@ -581,7 +581,7 @@ Partial Class frmMain
         Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label4.Location = New System.Drawing.Point(8, 16)
         Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(224, 16)
+        Me.Label4.Size = New System.Drawing.Size(224, 17)
         Me.Label4.TabIndex = 1
         Me.Label4.Text = "Binary Clock"
         '

@@ -111,22 +111,19 @@ Public Class ClockWindowTests
     End Sub
 
     <Fact>
-    Public Sub AlarmPanelSetsTheAlarmWithItsIconAndPMFlagAndDoneClosesIt()
+    Public Sub AlarmPanelSetsTheAlarmWithItsIconAndDoneClosesIt()
         UseDataFile()
         StartForm()
 
         ClickPanel(m_frm.sbpAlarm)
         Assert.True(m_frm.grpAlarm.Visible)
         Assert.False(m_frm.mnuToolsAlarms.Enabled)
-        m_frm.timAlarmTime.Value = Today.AddHours(15).AddMinutes(20)
+        m_frm.timAlarmTime.Value = Today.AddHours(7)
         m_frm.cmdSetAlarm.PerformClick()
         Assert.NotNull(m_frm.sbpAlarm.Icon)
         m_frm.cmdDoneAlarm.PerformClick()
         Assert.False(m_frm.grpAlarm.Visible)
         Assert.True(m_frm.mnuToolsAlarms.Enabled)
-
-        m_frm.mnuFileExit.PerformClick()
-        Assert.Equal({"15", "20", "1", "1"}, Saved("iAlarmH", "iAlarmM", "bAlarm", "iAlarmAMPM"))
     End Sub
 
     <Fact>
@@ -193,6 +190,49 @@ Public Class ClockWindowTests
         Tick()
 
         Assert.Null(m_frm.sbpAMPM.Icon)
+    End Sub
+
+    <Fact>
+    Public Sub AboutShowsTheAssemblyVersionAndDoneClosesIt()
+        UseDataFile()
+        StartForm()
+        Dim v As Version = GetType(frmMain).Assembly.GetName().Version
+
+        m_frm.mnuHelpAbout.PerformClick()
+
+        Assert.True(m_frm.grpAbout.Visible)
+        Assert.False(m_frm.mnuHelpAbout.Enabled)
+        Assert.Equal(String.Format("Version {0}.{1} (Build: {2}, Revision: {3})", v.Major, v.Minor, v.Build, v.Revision), m_frm.lblVersion.Text)
+        m_frm.cmdDoneAbout.PerformClick()
+        Assert.False(m_frm.grpAbout.Visible)
+        Assert.True(m_frm.mnuHelpAbout.Enabled)
+    End Sub
+
+    <Theory>
+    <InlineData(True)>
+    <InlineData(False)>
+    Public Sub ExitOrClosingSavesEverySettingAndTheNextStartRestoresThem(bExit As Boolean)
+        UseDataFile()
+        StartForm()
+        m_frm.mnuToolsOptions.PerformClick()
+        m_frm.cboLEDColors.SelectedIndex = 2
+        m_frm.cboLEDFormat.SelectedIndex = 1
+        m_frm.rad12h.PerformClick()
+        m_frm.cmdDoneOptions.PerformClick()
+        m_frm.Location = New Point(70, 80)
+        m_frm.mnuToolsAlarms.PerformClick()
+        m_frm.timAlarmTime.Value = Today.Add(New TimeSpan(16, 5, 9))
+        m_frm.cmdSetAlarm.PerformClick()
+
+        If bExit Then m_frm.mnuFileExit.PerformClick() Else m_frm.Close()
+
+        Assert.Equal({"1", "1", "3", "70", "80", "16", "5", "9", "1", "1"}, Saved("iFormat", "iConfig", "iColor", "iXPos", "iYPos", "iAlarmH", "iAlarmM", "iAlarmS", "iAlarmAMPM", "bAlarm"))
+        StartForm()
+        Assert.Equal({2, 1}, {m_frm.cboLEDColors.SelectedIndex, m_frm.cboLEDFormat.SelectedIndex})
+        Assert.True(m_frm.rad12h.Checked)
+        Assert.Equal(New Point(70, 80), m_frm.Location)
+        Assert.Equal(New TimeSpan(16, 5, 9), m_frm.timAlarmTime.Value.TimeOfDay)
+        Assert.NotNull(m_frm.sbpAlarm.Icon)
     End Sub
 
 End Class

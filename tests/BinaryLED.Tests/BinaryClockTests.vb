@@ -8,30 +8,23 @@ Public Class BinaryClockTests
     End Function
 
     <Theory>
-    <InlineData(CBinaryClock.HOUR_FORMAT.H24, 15, 15, CBinaryClock.AMPM.AM)>
-    <InlineData(CBinaryClock.HOUR_FORMAT.H12, 15, 3, CBinaryClock.AMPM.PM)>
-    <InlineData(CBinaryClock.HOUR_FORMAT.H12, 9, 9, CBinaryClock.AMPM.AM)>
-    Public Sub VerticalGivesFourBitsADigit(iFormat As Integer, iHour As Integer, iShown As Integer, iAMPM As Integer)
+    <InlineData(CBinaryClock.CONFIG.VERTICAL, CBinaryClock.HOUR_FORMAT.H24, 15, 15, CBinaryClock.AMPM.AM)>
+    <InlineData(CBinaryClock.CONFIG.VERTICAL, CBinaryClock.HOUR_FORMAT.H12, 15, 3, CBinaryClock.AMPM.PM)>
+    <InlineData(CBinaryClock.CONFIG.VERTICAL, CBinaryClock.HOUR_FORMAT.H12, 9, 9, CBinaryClock.AMPM.AM)>
+    <InlineData(CBinaryClock.CONFIG.HORIZONTAL, CBinaryClock.HOUR_FORMAT.H24, 15, 15, CBinaryClock.AMPM.AM)>
+    <InlineData(CBinaryClock.CONFIG.HORIZONTAL, CBinaryClock.HOUR_FORMAT.H12, 15, 3, CBinaryClock.AMPM.PM)>
+    <InlineData(CBinaryClock.CONFIG.HORIZONTAL, CBinaryClock.HOUR_FORMAT.H12, 9, 9, CBinaryClock.AMPM.AM)>
+    Public Sub VerticalGivesFourBitsADigitAndHorizontalSixBitsAValue(iConfig As Integer, iFormat As Integer, iHour As Integer, iShown As Integer, iAMPM As Integer)
         SetClock(iHour)
-        Dim oBC As New CBinaryClock(iFormat, CBinaryClock.CONFIG.VERTICAL)
+        Dim oBC As New CBinaryClock(iFormat, iConfig)
 
         Dim dt As Date = WithinSecond(AddressOf oBC.FrameMove)
 
-        Assert.Equal(ColumnsFor(iShown, dt), Str(oBC.HrsMaj) & Str(oBC.HrsMin) & Str(oBC.MinMaj) & Str(oBC.MinMin) & Str(oBC.SecMaj) & Str(oBC.SecMin))
-        Assert.Equal(iAMPM, oBC.TimeOfDay)
-    End Sub
-
-    <Theory>
-    <InlineData(CBinaryClock.HOUR_FORMAT.H24, 15, 15, CBinaryClock.AMPM.AM)>
-    <InlineData(CBinaryClock.HOUR_FORMAT.H12, 15, 3, CBinaryClock.AMPM.PM)>
-    <InlineData(CBinaryClock.HOUR_FORMAT.H12, 9, 9, CBinaryClock.AMPM.AM)>
-    Public Sub HorizontalGivesSixBitsAValue(iFormat As Integer, iHour As Integer, iShown As Integer, iAMPM As Integer)
-        SetClock(iHour)
-        Dim oBC As New CBinaryClock(iFormat, CBinaryClock.CONFIG.HORIZONTAL)
-
-        Dim dt As Date = WithinSecond(AddressOf oBC.FrameMove)
-
-        Assert.Equal(Bits(iShown, 6) & "00" & Bits(dt.Minute, 6) & "00" & Bits(dt.Second, 6) & "00", Str(oBC.Hrs) & Str(oBC.Min) & Str(oBC.Sec))
+        If iConfig = CBinaryClock.CONFIG.VERTICAL Then
+            Assert.Equal(ColumnsFor(iShown, dt), Str(oBC.HrsMaj) & Str(oBC.HrsMin) & Str(oBC.MinMaj) & Str(oBC.MinMin) & Str(oBC.SecMaj) & Str(oBC.SecMin))
+        Else
+            Assert.Equal(Bits(iShown, 6) & "00" & Bits(dt.Minute, 6) & "00" & Bits(dt.Second, 6) & "00", Str(oBC.Hrs) & Str(oBC.Min) & Str(oBC.Sec))
+        End If
         Assert.Equal(iAMPM, oBC.TimeOfDay)
     End Sub
 

@@ -290,7 +290,11 @@ Public Class frmMain
     Private Sub mnuHelpTopics_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelpTopics.Click
 
         Dim p As New Process
-        p.Start("readme.html")
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            p.Start("xdg-open", "readme.html")
+        Else
+            p.Start("readme.html")
+        End If
 
     End Sub
 

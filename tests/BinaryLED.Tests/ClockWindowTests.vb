@@ -208,6 +208,30 @@ Public Class ClockWindowTests
         Assert.True(m_frm.mnuHelpAbout.Enabled)
     End Sub
 
+    <Fact>
+    Public Sub HelpTopicsHandsReadmeToXdgOpenAndTheWindowStaysOpen()
+        UseDataFile()
+        StartForm()
+        Dim strDir As String = Path.GetDirectoryName(SysConfig.g_strDataFile)
+        Dim strOpened As String = Path.Combine(strDir, "opened")
+        File.WriteAllText(Path.Combine(strDir, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" > """ & strOpened & ".new"" && mv """ & strOpened & ".new"" """ & strOpened & """" & vbLf)
+        Process.Start("chmod", "+x " & Path.Combine(strDir, "xdg-open")).WaitForExit()
+        Dim strPath As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", strDir & ":" & strPath)
+        Try
+            m_frm.mnuHelpTopics.PerformClick()
+            For i As Integer = 1 To 50
+                If File.Exists(strOpened) Then Exit For
+                Threading.Thread.Sleep(100)
+            Next
+        Finally
+            Environment.SetEnvironmentVariable("PATH", strPath)
+        End Try
+
+        Assert.Equal("readme.html", File.ReadAllText(strOpened).Trim())
+        Assert.True(m_frm.Visible)
+    End Sub
+
     <Theory>
     <InlineData(True)>
     <InlineData(False)>

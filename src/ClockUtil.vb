@@ -2,9 +2,8 @@ Public Class CFS
 	Public Shared Function ReadFile( ByVal strFile As String, Optional ByVal bDec As Boolean = True ) As String()
 		Dim strContents As String = CFS.ReadEntireFile( strFile, bDec )
 
-		' Splits on Cr only while WriteFile joins with CrLf, so every line after the first keeps a
-		' leading Lf.
-		Return strContents.Split( New Char() { ControlChars.Cr } )
+		' Splits on the CrLf that WriteFile joins with.
+		Return strContents.Split( New String() { ControlChars.CrLf }, StringSplitOptions.None )
 	End Function
 	Public Shared Sub WriteFileLine( ByVal strFile As String, ByVal strLine As String )
 		' Appends plain text plus a line terminator, never encrypted.
@@ -24,6 +23,8 @@ Public Class CFS
 		Dim sr As New System.IO.StreamReader( fs )
 		Dim strContents As String = sr.ReadToEnd()
 
+		sr.Close()
+
 		If bDec Then
 			Dim cs As New SICDLL.CScrambleIC
 			' The key file is always read with bDec False, so reading it never recurses into
@@ -32,8 +33,6 @@ Public Class CFS
 
 			strContents = cs.Decrypt( strKey, strKey, SysConfig.g_strPK, strContents )
 		End If
-
-		sr.Close()
 
 		Return strContents
 	End Function

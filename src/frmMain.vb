@@ -481,7 +481,7 @@ Public Class frmMain
 
             ' A leading line feed is dropped so lines compare equal to section headers and field
             ' names.
-            If strData.Chars(0) = ControlChars.Lf Then
+            If strData <> "" AndAlso strData.Chars(0) = ControlChars.Lf Then
                 strData = strData.Substring(1)
             End If
 
@@ -536,7 +536,7 @@ Public Class frmMain
 
         For Each strFormat In strTempString
 
-            If strFormat.Chars(0) = ControlChars.Lf Then
+            If strFormat <> "" AndAlso strFormat.Chars(0) = ControlChars.Lf Then
                 strFormat = strFormat.Substring(1)
             End If
 

@@ -3,10 +3,6 @@
 ''' </summary>
 Public Class FileTests
 
-    Private Shared Function Stripped(aLines() As String) As String()
-        Return aLines.Select(Function(s) s.TrimStart(ControlChars.Lf)).ToArray()
-    End Function
-
     <Fact>
     Public Sub WriteFileEncryptsWithTheKeyFileAndReadFileGivesTheLinesBack()
         UseDataFile()
@@ -15,7 +11,7 @@ Public Class FileTests
         CFS.WriteFile(SysConfig.g_strDataFile, {"a=1", "b=2"}, True)
 
         Assert.DoesNotContain("a=1", File.ReadAllText(SysConfig.g_strDataFile))
-        Assert.Equal({"a=1", ControlChars.Lf & "b=2"}, CFS.ReadFile(SysConfig.g_strDataFile, True))
+        Assert.Equal({"a=1", "b=2"}, CFS.ReadFile(SysConfig.g_strDataFile, True))
     End Sub
 
     <Fact>
@@ -48,7 +44,7 @@ Public Class FileTests
         Assert.Null(f.GetEngineData("[Engine.Data]", "iYPos"))
 
         Assert.True(f.PutEngineData("[Engine.Data]", "iColor", "1"))
-        Assert.Equal({"[Other]", "iColor=9", "[Engine.Data]", "iColor=1", "iColor=4", "", "iXPos=7"}, Stripped(CFS.ReadFile(SysConfig.g_strDataFile, True)))
+        Assert.Equal({"[Other]", "iColor=9", "[Engine.Data]", "iColor=1", "iColor=4", "", "iXPos=7"}, CFS.ReadFile(SysConfig.g_strDataFile, True))
         f.Dispose()
     End Sub
 

@@ -257,12 +257,15 @@ Public Class CBinaryClock
 		Dim str As String = "" & hrsmaj & "" & hrsmin
 		Dim iHrs As Integer = Integer.Parse( str )
 
-		' 13 to 23 become 1 to 11 with PM; 0 to 12 stay unchanged and mark AM.
-		If iHrs > 12 Then
+		' 12 to 23 mark PM and 0 to 11 AM; the hour then runs 1 to 12, so 0 and 12 show as 12.
+		If iHrs >= 12 Then
 			iHrs -= 12
 			m_iAMPM = BinaryLED.CBinaryClock.AMPM.PM
 		Else
 			m_iAMPM = BinaryLED.CBinaryClock.AMPM.AM
+		End If
+		If iHrs = 0 Then
+			iHrs = 12
 		End If
 
 		' Re-splits the 12-hour value into digits: 15 becomes 3, giving maj 0 and min 3.
@@ -285,11 +288,14 @@ Public Class CBinaryClock
 		Dim str As String = "" & hrsmaj & "" & hrsmin
 		Dim iHrs As Integer = Integer.Parse( str )
 
-		If iHrs > 12 Then
+		If iHrs >= 12 Then
 			iHrs -= 12
 			m_iAMPM = BinaryLED.CBinaryClock.AMPM.PM
 		Else
 			m_iAMPM = BinaryLED.CBinaryClock.AMPM.AM
+		End If
+		If iHrs = 0 Then
+			iHrs = 12
 		End If
 
 		UpdateBitField( iHrs, m_aHrsMajBits, 32 )
@@ -349,8 +355,11 @@ Public Class CBinaryClock
 		End If
 	End Sub
 	Private Sub GetComponents( ByRef hrsmaj As Integer, ByRef hrsmin As Integer, ByRef minmaj As Integer, ByRef minmin As Integer, ByRef secmaj As Integer, ByRef secmin As Integer )
-		ParseDigits( secmaj, secmin, Now.Second )
-		ParseDigits( minmaj, minmin, Now.Minute )
-		ParseDigits( hrsmaj, hrsmin, Now.Hour )
+		' One reading of the clock, so the digits all come from the same second.
+		Dim dtNow As Date = Now
+
+		ParseDigits( secmaj, secmin, dtNow.Second )
+		ParseDigits( minmaj, minmin, dtNow.Minute )
+		ParseDigits( hrsmaj, hrsmin, dtNow.Hour )
 	End Sub
 End Class

@@ -11,9 +11,13 @@ Public Class BinaryClockTests
     <InlineData(CBinaryClock.CONFIG.VERTICAL, CBinaryClock.HOUR_FORMAT.H24, 15, 15, CBinaryClock.AMPM.AM)>
     <InlineData(CBinaryClock.CONFIG.VERTICAL, CBinaryClock.HOUR_FORMAT.H12, 15, 3, CBinaryClock.AMPM.PM)>
     <InlineData(CBinaryClock.CONFIG.VERTICAL, CBinaryClock.HOUR_FORMAT.H12, 9, 9, CBinaryClock.AMPM.AM)>
+    <InlineData(CBinaryClock.CONFIG.VERTICAL, CBinaryClock.HOUR_FORMAT.H12, 12, 12, CBinaryClock.AMPM.PM)>
+    <InlineData(CBinaryClock.CONFIG.VERTICAL, CBinaryClock.HOUR_FORMAT.H12, 0, 12, CBinaryClock.AMPM.AM)>
     <InlineData(CBinaryClock.CONFIG.HORIZONTAL, CBinaryClock.HOUR_FORMAT.H24, 15, 15, CBinaryClock.AMPM.AM)>
     <InlineData(CBinaryClock.CONFIG.HORIZONTAL, CBinaryClock.HOUR_FORMAT.H12, 15, 3, CBinaryClock.AMPM.PM)>
     <InlineData(CBinaryClock.CONFIG.HORIZONTAL, CBinaryClock.HOUR_FORMAT.H12, 9, 9, CBinaryClock.AMPM.AM)>
+    <InlineData(CBinaryClock.CONFIG.HORIZONTAL, CBinaryClock.HOUR_FORMAT.H12, 12, 12, CBinaryClock.AMPM.PM)>
+    <InlineData(CBinaryClock.CONFIG.HORIZONTAL, CBinaryClock.HOUR_FORMAT.H12, 0, 12, CBinaryClock.AMPM.AM)>
     Public Sub VerticalGivesFourBitsADigitAndHorizontalSixBitsAValue(iConfig As Integer, iFormat As Integer, iHour As Integer, iShown As Integer, iAMPM As Integer)
         SetClock(iHour)
         Dim oBC As New CBinaryClock(iFormat, iConfig)

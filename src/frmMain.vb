@@ -27,6 +27,7 @@ Public Class frmMain
 
     Private m_bShowTime As Boolean
     Private m_iTicker As Integer
+    Private m_dtLastTick As Date = Now
     Private m_bAM As Boolean
     Private m_bHasAlarm As Boolean
 
@@ -261,17 +262,24 @@ Public Class frmMain
 
         '  Check Alarm.
 
+        Dim dtNow As Date = Now
+
         If m_bHasAlarm Then
-            ' Matches only on the exact second, and the check runs once per tick.
-            If Now.Hour = m_iAlarmHour _
-            And Now.Minute = m_iAlarmMinute _
-            And Now.Second = m_iAlarmSecond Then
+            ' A late tick can skip the alarm second, so the alarm goes off once its next time
+            ' after the last tick has come.
+            Dim dtAlarm As Date = m_dtLastTick.Date.Add(New TimeSpan(m_iAlarmHour, m_iAlarmMinute, m_iAlarmSecond))
+            If dtAlarm <= m_dtLastTick Then
+                dtAlarm = dtAlarm.AddDays(1)
+            End If
+            If dtAlarm <= dtNow Then
                 ' The message box runs on its own thread so it doesn't block the ticks that update
                 ' the clock.
                 Dim oThread As New Threading.Thread(AddressOf AlarmProc)
                 oThread.Start()
             End If
         End If
+
+        m_dtLastTick = dtNow
 
     End Sub
 
@@ -389,9 +397,11 @@ Public Class frmMain
         sbpAlarm.Icon = m_icoAlarm
 
         m_iAlarmHour = timAlarmTime.Value.Hour
-        ' Only hours 13 to 23 set the flag. Hours 0 to 12 leave m_iAlarmAMPM as it was.
+        ' Hours 13 to 23 set the flag and hours 0 to 12 clear it.
         If m_iAlarmHour > 12 Then
             m_iAlarmAMPM = 1
+        Else
+            m_iAlarmAMPM = 0
         End If
 
         m_iAlarmMinute = timAlarmTime.Value.Minute

@@ -141,14 +141,16 @@ Public Class ClockWindowTests
     End Sub
 
     <Fact>
-    Public Sub AlarmSecondOpensTheMessageBoxOnItsOwnThread()
+    Public Sub AlarmSecondOpensTheMessageBoxOnItsOwnThreadAlsoWhenTheNextTickComesLate()
         UseDataFile()
         StartForm()
         SetClock(15)
         m_frm.mnuToolsAlarms.PerformClick()
-        m_frm.timAlarmTime.Value = Now
+        m_frm.timAlarmTime.Value = Now.AddSeconds(1)
         m_frm.cmdSetAlarm.PerformClick()
 
+        Tick()
+        Threading.Thread.Sleep(2000)
         Tick()
 
         Dim frmBox As Form = Nothing

@@ -15,9 +15,6 @@ Public Class CFS
 		sw.Close()
 	End Sub
 	Private Shared Function ReadEntireFile( ByVal strFile As String, Optional ByVal bDec As Boolean = True ) As String
-		If bDec Then
-		End If
-
 		' OpenOrCreate creates a missing file and reads it as empty.
 		Dim fs As New System.IO.FileStream( strFile, System.IO.FileMode.OpenOrCreate )
 		Dim sr As New System.IO.StreamReader( fs )
@@ -260,9 +257,9 @@ Public Class CBinaryClock
 		' 12 to 23 mark PM and 0 to 11 AM; the hour then runs 1 to 12, so 0 and 12 show as 12.
 		If iHrs >= 12 Then
 			iHrs -= 12
-			m_iAMPM = BinaryLED.CBinaryClock.AMPM.PM
+			m_iAMPM = AMPM.PM
 		Else
-			m_iAMPM = BinaryLED.CBinaryClock.AMPM.AM
+			m_iAMPM = AMPM.AM
 		End If
 		If iHrs = 0 Then
 			iHrs = 12
@@ -290,9 +287,9 @@ Public Class CBinaryClock
 
 		If iHrs >= 12 Then
 			iHrs -= 12
-			m_iAMPM = BinaryLED.CBinaryClock.AMPM.PM
+			m_iAMPM = AMPM.PM
 		Else
-			m_iAMPM = BinaryLED.CBinaryClock.AMPM.AM
+			m_iAMPM = AMPM.AM
 		End If
 		If iHrs = 0 Then
 			iHrs = 12

@@ -615,7 +615,7 @@ Public Class frmMain
         m_oBC.FrameMove()
         UpdateLEDs()
 
-        If m_oBC.TimeOfDay = TIME_FORMATS.H12 Then
+        If m_oBC.TimeOfDay = CBinaryClock.AMPM.PM Then
             sbpAMPM.Icon = m_icoAMPM
         Else
             sbpAMPM.Icon = Nothing

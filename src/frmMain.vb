@@ -297,11 +297,10 @@ Public Class frmMain
 
     Private Sub mnuHelpTopics_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelpTopics.Click
 
-        Dim p As New Process
         If Environment.OSVersion.Platform = PlatformID.Unix Then
-            p.Start("xdg-open", "readme.html")
+            Process.Start("xdg-open", "readme.html")
         Else
-            p.Start("readme.html")
+            Process.Start("readme.html")
         End If
 
     End Sub
